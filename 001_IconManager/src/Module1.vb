@@ -73,4 +73,42 @@ Module Module1
             End Try
         Next
     End Sub
+
+    Private Const WindowMetricsKey As String = "Control Panel\Desktop\WindowMetrics"
+
+    '桌面图标尺寸（像素）
+    Public Property ShellIconSize() As String
+        Get
+            Return Registry.CurrentUser.OpenSubKey(WindowMetricsKey).GetValue("Shell Icon Size")
+        End Get
+        Set(ByVal value As String)
+            Registry.CurrentUser.CreateSubKey(WindowMetricsKey).SetValue("Shell Icon Size", value)
+        End Set
+    End Property
+
+    '水平间距（注册表中的负值）
+    Public WriteOnly Property IconSpacing() As String
+        Set(ByVal value As String)
+            Registry.CurrentUser.CreateSubKey(WindowMetricsKey).SetValue("IconSpacing", value)
+        End Set
+    End Property
+
+    '垂直间距（注册表中的负值）
+    Public WriteOnly Property IconVerticalspacing() As String
+        Set(ByVal value As String)
+            Registry.CurrentUser.CreateSubKey(WindowMetricsKey).SetValue("IconVerticalSpacing", value)
+        End Set
+    End Property
+
+    '删除两个间距, Windows 使用默认值
+    Public Sub delSpacing()
+        Dim myKey As RegistryKey = Registry.CurrentUser.CreateSubKey(WindowMetricsKey)
+        myKey.DeleteValue("IconSpacing", False)
+        myKey.DeleteValue("IconVerticalSpacing", False)
+    End Sub
+
+    '设置 ListView 的图标间距 (LVM_SETICONSPACING)
+    Public Sub ListViewSetSpacing(ByVal lv As ListView, ByVal cx As Integer, ByVal cy As Integer)
+        SendMessageLong(lv.Handle.ToInt32, LVM_FIRST + 53, 0, cy * &H10000 + cx)
+    End Sub
 End Module

@@ -224,4 +224,46 @@ Module Module2
         Catch
         End Try
     End Sub
+
+    Private Const HideDesktopIconsKey As String = "Software\Microsoft\Windows\CurrentVersion\Explorer\HideDesktopIcons\NewStartPanel"
+    Private Const MyDocumentsCLSID As String = "{450D8FBA-AD25-11D0-98A8-0800361B1103}"
+
+    'Get DesktopSystemIcons: name, icon, CLSID in the second column, checked when shown
+    Public Sub GetDesktopSystemIcons(ByVal lv As ListView, ByVal il As ImageList)
+        Dim names() As String = {"我的电脑", "我的文档", "网上邻居", "Internet Explorer"}
+        Dim classIDs() As String = {"{20D04FE0-3AEA-1069-A2D8-08002B30309D}", MyDocumentsCLSID, "{208D2C60-3AEA-1069-A2D7-08002B30309D}", "{871C5380-42A0-1069-A2EA-08002B30309D}"}
+        Dim iconFiles() As String = {"explorer.exe", "shell32.dll", "shell32.dll", "shell32.dll"}
+        Dim iconIndexes() As Integer = {0, 126, 17, 13}
+        Dim lvItem As ListViewItem
+        lv.Items.Clear()
+        il.Images.Clear()
+        For i As Integer = 0 To names.Length - 1
+            lvItem = New ListViewItem(New String() {names(i), classIDs(i)})
+            il.Images.Add(PCL.MyClsIcon.ExtractIcons(iconFiles(i), iconIndexes(i)))
+            lvItem.ImageIndex = i
+            ' A missing value or key reads as 0, shown.
+            lvItem.Checked = CInt(Registry.GetValue("HKEY_CURRENT_USER\" + HideDesktopIconsKey, classIDs(i), 0)) = 0
+            lv.Items.Add(lvItem)
+        Next
+    End Sub
+
+    'Save DesktopSystemIcons: 0 shown, 1 hidden
+    Public Sub SaveDesktopSystemIcons(ByVal lv As ListView)
+        objRK = Registry.CurrentUser.CreateSubKey(HideDesktopIconsKey)
+        For Each lvItem As ListViewItem In lv.Items
+            objRK.SetValue(lvItem.SubItems(1).Text, IIf(lvItem.Checked, 0, 1), RegistryValueKind.DWord)
+        Next
+    End Sub
+
+    'The first desktop icon: My Documents' SortOrderIndex &H48 puts it first, &H54 after My Computer
+    Public Property GetSetFirstIcon() As String
+        Get
+            If CInt(Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\CLSID\" + MyDocumentsCLSID, "SortOrderIndex", 0)) = &H48 Then Return "我的文档"
+            Return "我的电脑"
+        End Get
+        Set(ByVal value As String)
+            objRK = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer\CLSID\" + MyDocumentsCLSID)
+            objRK.SetValue("SortOrderIndex", IIf(value = "我的文档", &H48, &H54), RegistryValueKind.DWord)
+        End Set
+    End Property
 End Module

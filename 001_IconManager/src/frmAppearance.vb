@@ -28,8 +28,8 @@ Public Class frmAppearance
                     nudHorizontalSpacing.Value = 200
                 End If
             End If
-            R = SystemParametersInfo(13, 0, YSpacing, 0)
-            R = SystemParametersInfo(13, YSpacing, 0L, 3)
+            R = SystemParametersInfo(SPI_ICONVERTICALSPACING, 0, YSpacing, 0)
+            R = SystemParametersInfo(SPI_ICONVERTICALSPACING, YSpacing, 0L, 3)
             If R Then
                 If YSpacing <= 200 And YSpacing >= 1 Then
                     nudIconVerticalspacing.Value = YSpacing

@@ -29,9 +29,10 @@ Public Class Uninstaller
         Dim FileLocation, IconIndex, FileName As String
         For Each strSubKey In objRK.GetSubKeyNames
             Try
-                ' Subkeys starting with "KB" are treated as hotfixes and skipped when NoShowHotFix
+                ' Subkeys starting with "KB" (in any case: key names are case-insensitive, and Mono
+                ' gives them in lower case) are treated as hotfixes and skipped when NoShowHotFix
                 ' is set.
-                If NoShowHotFix = True AndAlso strSubKey.StartsWith("KB") Then Exit Try
+                If NoShowHotFix = True AndAlso strSubKey.ToUpper.StartsWith("KB") Then Exit Try
                 objSubRK = objRK.OpenSubKey(strSubKey)
                 If objSubRK.GetValueNames Is Nothing Then Exit Try
 
@@ -358,6 +359,8 @@ Public Class Uninstaller
     Private ReadOnly Property GetStartMenuFiles() As String()
         Get
             Dim strDir As String = Environment.GetFolderPath(Environment.SpecialFolder.StartMenu)
+            ' No Start menu folder (Mono): the "All Users" path built below would be "\", the root.
+            If strDir = "" Then Return New String() {}
             ' The per-user Start menu is scanned first. The all-users one follows with bln False,
             ' so both sets of shortcuts end up in one array.
             GetEachDirFiles(strDir, True, "*.lnk")
@@ -377,6 +380,8 @@ Public Class Uninstaller
                 strDir = strNewDir
             End If
             GetEachDirFiles(strDir, False, "*.lnk")
+            ' No shortcut found: an empty list, which GetAppPath's loops can walk.
+            If arrEachDirFiles Is Nothing Then Return New String() {}
             Return arrEachDirFiles
         End Get
     End Property
@@ -419,7 +424,9 @@ Public Class Uninstaller
     '判断注册表子项是否存在
     Public ReadOnly Property IsExistSubKey(ByVal SubKeyName As String) As Boolean
         Get
-            If objRK.OpenSubKey(SubKeyName) Is Nothing Then Return 0
+            ' The key list is read afresh: Mono's OpenSubKey still finds a key this process has
+            ' opened before after another process (the uninstaller) deleted it.
+            If Not objRK.GetSubKeyNames.Contains(SubKeyName, StringComparer.OrdinalIgnoreCase) Then Return 0
             Return 1
         End Get
     End Property

@@ -10,10 +10,9 @@ Public Class frmMain
     Private blnLVISel As Boolean
     Private getAppSizeThread As Thread
     ''' <summary>
-    ''' Parent of the system directory, e.g. C:\Windows\System32 gives C:\Windows; used to reach
-    ''' inf\sysoc.inf.
+    ''' The Windows folder (%WinDir%), e.g. C:\Windows; used to reach inf\sysoc.inf.
     ''' </summary>
-    Private winPath As String = Directory.GetParent(Environment.SystemDirectory).ToString
+    Private winPath As String = Environment.ExpandEnvironmentVariables("%WinDir%")
     Private initLoad As Boolean
 
 #Region " 窗体代码 "
