@@ -21,14 +21,14 @@ Public Class InstanceRunning
         For Each p As Process In Process.GetProcesses
             Try
                 If p.Id <> current.Id AndAlso (String.Compare(p.ProcessName, current.ProcessName, True) = 0 OrElse _
-                                               String.Compare(MonoExeName(p.Id), current.ProcessName, True) = 0) Then Return True
+                                               (p.ProcessName.StartsWith("mono") AndAlso String.Compare(MonoExeName(p.Id), current.ProcessName, True) = 0)) Then Return True
             Catch ex As Exception       '进程已退出
             End Try
         Next
         Return False
     End Function
 
-    ''' <summary>Mono 下其他程序的进程名都是 mono：从 /proc/进程号/cmdline 取其运行的 .exe 名。</summary>
+    ''' <summary>Mono 下其他程序的进程名都是 mono（mono-sgen）：从 /proc/进程号/cmdline 取其运行的 .exe 名。</summary>
     Private Shared Function MonoExeName(ByVal id As Integer) As String
         If Not IO.File.Exists("/proc/" & id & "/cmdline") Then Return ""
         For Each arg As String In IO.File.ReadAllText("/proc/" & id & "/cmdline").Split(ControlChars.NullChar)
@@ -65,8 +65,9 @@ Public Class MyClsDetermineRegister
                 key.SetValue("FirstRun", firstRun.ToString("yyyy-MM-dd"))
             End If
             Dim days As Integer = TrialDays - CInt((Date.Today - firstRun).TotalDays)
-            If days <= 0 Then Return "已过期"
-            Return CStr(Math.Min(days, TrialDays))
+            '首次运行日期在今天之后（改过日期或时钟）也按过期处理
+            If days <= 0 OrElse firstRun > Date.Today Then Return "已过期"
+            Return CStr(days)
         End Using
     End Function
 End Class

@@ -104,7 +104,7 @@ Partial Public Class frmFolderChange
 
     Private strBGPath As String
     Private Sub biSelBG_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles biSelBG.Click
-        OpenFileDialog1.InitialDirectory = Environment.ExpandEnvironmentVariables("%WinDir%") + "\web\wallpaper"
+        OpenFileDialog1.InitialDirectory = Environment.ExpandEnvironmentVariables("%WINDIR%") + "\web\wallpaper"
         OpenFileDialog1.Filter = "图片文件 (*.BMP;*.JPG;*.GIF)|*.BMP;*.JPG;*.GIF|所有文件 (*.*)|*.*"
         ' On cancel the previous path is kept, and the preview below is reloaded from it.
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
@@ -136,7 +136,7 @@ Partial Public Class frmFolderChange
 
     Private strThumPath As String
     Private Sub biSelThum_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles biSelThum.Click
-        OpenFileDialog1.InitialDirectory = Environment.ExpandEnvironmentVariables("%WinDir%") + "\web\wallpaper"
+        OpenFileDialog1.InitialDirectory = Environment.ExpandEnvironmentVariables("%WINDIR%") + "\web\wallpaper"
         OpenFileDialog1.Filter = "图片文件 (*.BMP;*.JPG;*.GIF)|*.BMP;*.JPG;*.GIF|所有文件 (*.*)|*.*"
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             strThumPath = OpenFileDialog1.FileName

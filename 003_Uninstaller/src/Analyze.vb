@@ -467,6 +467,8 @@ Public Class Analyze
     ''' <param name="Description">来源描述</param>
     ''' <remarks></remarks>
     Private Sub AddListViewItem(ByVal AddItemName As String, ByVal SearchItem As String, ByVal Description As String)
+        ' Called on the scan thread: the row is added on the form's own thread (see frmAnalyze.Search).
+        If objFrmAnalyze.InvokeRequired Then objFrmAnalyze.Invoke(New Action(Of String, String, String)(AddressOf AddListViewItem), AddItemName, SearchItem, Description) : Return
         Dim arrTemp(2) As String
         Dim lstItem As ListViewItem = Nothing
         '************************************************************

@@ -162,6 +162,12 @@ Public Class frmAnalyze
     Private Sub Search()
         objAnalyze.SearchFilesAndDirectorys()
         objAnalyze.SearchRegistry()
+        ' The result is shown on the form's own thread: under Mono a control changed from another
+        ' thread can break its painting (Windows passes such calls to the control's thread itself).
+        Me.BeginInvoke(New MethodInvoker(AddressOf ShowSearchResult))
+    End Sub
+
+    Private Sub ShowSearchResult()
         Application.DoEvents()
         btnAnalyze.Text = "分析"
         If livSummary.CheckedItems.Count > 0 Then

@@ -10,9 +10,10 @@ Public Class frmMain
     Private blnLVISel As Boolean
     Private getAppSizeThread As Thread
     ''' <summary>
-    ''' The Windows folder (%WinDir%), e.g. C:\Windows; used to reach inf\sysoc.inf.
+    ''' The Windows folder (%WINDIR%: Mono's variable names are case-sensitive), e.g. C:\Windows;
+    ''' used to reach inf\sysoc.inf.
     ''' </summary>
-    Private winPath As String = Environment.ExpandEnvironmentVariables("%WinDir%")
+    Private winPath As String = Environment.ExpandEnvironmentVariables("%WINDIR%")
     Private initLoad As Boolean
 
 #Region " 窗体代码 "

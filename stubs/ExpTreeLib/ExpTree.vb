@@ -125,7 +125,9 @@ Namespace ExpTreeLib
             If item.IconIndexNormal = 0 Then Return
             e.Node.Nodes.Clear()
             Try
-                For Each folder As String In Directory.GetDirectories(item.Path)
+                Dim folders() As String = Directory.GetDirectories(item.Path)
+                Array.Sort(folders, StringComparer.OrdinalIgnoreCase)
+                For Each folder As String In folders
                     AddNode(e.Node.Nodes, New CShItem(folder, System.IO.Path.GetFileName(folder), 2, 3))
                 Next
             Catch ex As Exception

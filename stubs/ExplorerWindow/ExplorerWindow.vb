@@ -30,6 +30,7 @@ Module ExplorerWindow
         Next
         Dim frm As New Form With {.Text = folder, .Width = 520, .Height = 360}
         frm.Controls.Add(lv)
+        AddHandler frm.Shown, Sub() If lv.SelectedItems.Count > 0 Then lv.SelectedItems(0).EnsureVisible()
         Application.Run(frm)
     End Sub
 End Module

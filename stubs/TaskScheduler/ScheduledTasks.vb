@@ -18,10 +18,10 @@ Public Class ScheduledTasks
         Return Path.Combine(Folder, name)
     End Function
 
-    ''' <summary>The saved tasks' file names, "name.job".</summary>
+    ''' <summary>The saved tasks' file names, "name.job", in name order as Windows lists its Tasks folder.</summary>
     Public Function GetTaskNames() As String()
         If Not Directory.Exists(Folder) Then Return New String() {}
-        Return Directory.GetFiles(Folder, "*.job").Select(Function(f) Path.GetFileName(f)).ToArray()
+        Return Directory.GetFiles(Folder, "*.job").Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.OrdinalIgnoreCase).ToArray()
     End Function
 
     ''' <summary>The saved task, Nothing when there is none of that name.</summary>

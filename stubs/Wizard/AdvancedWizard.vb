@@ -47,7 +47,6 @@ Public Class AdvancedWizard
     Public Event PageChanged(ByVal sender As Object, ByVal e As PageChangedEventArgs)
     Public Event Cancel(ByVal sender As Object, ByVal e As EventArgs)
     Public Event Finish(ByVal sender As Object, ByVal e As EventArgs)
-    Public Event Help(ByVal sender As Object, ByVal e As EventArgs)
 
     Public ReadOnly Property WizardPages As WizardPageCollection
     Public Property ButtonLayout As ButtonLayoutKind
@@ -66,12 +65,14 @@ Public Class AdvancedWizard
     Public Sub New()
         WizardPages = New WizardPageCollection(Me)
         bar.Controls.AddRange(New Control() {btnHelp, btnBack, btnNext, btnFinish, btnCancel})
+        For Each b As Button In New Button() {btnBack, btnNext, btnFinish, btnCancel}
+            b.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        Next
         Controls.Add(bar)
         AddHandler btnBack.Click, Sub() GoToPage(WizardPages(CurrentIndex).PreviousPage)
         AddHandler btnNext.Click, AddressOf NextClick
         AddHandler btnFinish.Click, Sub() RaiseEvent Finish(Me, EventArgs.Empty)
         AddHandler btnCancel.Click, Sub() RaiseEvent Cancel(Me, EventArgs.Empty)
-        AddHandler btnHelp.Click, Sub() RaiseEvent Help(Me, EventArgs.Empty)
     End Sub
 
     ' Pages are docked in the space above the button row.
@@ -112,15 +113,15 @@ Public Class AdvancedWizard
     ' The shown buttons line up from the right: Back, Next, Finish, Cancel.
     Private Sub UpdateButtons()
         Dim last As Boolean = CurrentIndex = WizardPages.Count - 1
+        Dim shown() As Boolean = {True, finishAlways OrElse finishPage OrElse last, Not last, True}
+        Dim buttons() As Button = {btnCancel, btnFinish, btnNext, btnBack}
         btnBack.Enabled = backEnabled AndAlso CurrentIndex > 0
-        btnNext.Visible = Not last
-        btnFinish.Visible = finishAlways OrElse finishPage OrElse last
         Dim x As Integer = bar.Width - 4
-        For Each b As Button In New Button() {btnCancel, btnFinish, btnNext, btnBack}
-            If b.Visible Then
-                x -= b.Width + 6
-                b.Location = New Point(x, 8)
-                b.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        For i As Integer = 0 To buttons.Length - 1
+            buttons(i).Visible = shown(i)
+            If shown(i) Then
+                x -= buttons(i).Width + 6
+                buttons(i).Location = New Point(x, 8)
             End If
         Next
     End Sub

@@ -120,6 +120,8 @@ Public Class JobTests
         ClearIconKeys()
         Using frm As New frmCustomExplorer
             frm.livCustomDrive.Items.Add(New ListViewItem(New String() {"C:", "", "", "", "", "shell32.dll", "8", "", "false"}))
+            ' Selections need the list's window, which showing the form would make.
+            Dim handle As IntPtr = frm.livCustomDrive.Handle
             SelectRow(frm.livCustomDrive, 0)
             Answering(Sub() Click(frm, "biDriveChange"), Pick(5))
             Answering(Sub() Click(frm, "btnApply"), Answer(DialogResult.OK))
@@ -144,6 +146,12 @@ Public Class JobTests
                 frm.Show()
                 Assert.Equal("旧提示", frm.txtNote.Text)
                 Assert.Equal(Color.FromArgb(0, 128, 255).ToArgb(), frm.lblFontCol.ForeColor.ToArgb())
+                Dim initialDir As String = Nothing
+                Answering(Sub() Click(frm, "biSelBG"), Sub(f)
+                                                           initialDir = frm.OpenFileDialog1.InitialDirectory
+                                                           f.DialogResult = DialogResult.Cancel
+                                                       End Sub)
+                Assert.Equal(Environment.GetEnvironmentVariable("WINDIR") & "\web\wallpaper", initialDir)
                 frm.txtNote.Text = "新提示"
                 frm.lblFontCol.ForeColor = Color.FromArgb(18, 52, 86)
                 Answering(Sub() frm.btnApply.PerformClick(), Answer(DialogResult.No))

@@ -27,6 +27,8 @@ Public Class PCLTests
         Assert.Equal("1", MyClsDetermineRegister.DetermineRegistered(""))
         ProgramKey().SetValue("FirstRun", Date.Today.AddDays(-31).ToString("yyyy-MM-dd"))
         Assert.Equal("已过期", MyClsDetermineRegister.DetermineRegistered(""))
+        ProgramKey().SetValue("FirstRun", Date.Today.AddDays(10).ToString("yyyy-MM-dd"))
+        Assert.Equal("已过期", MyClsDetermineRegister.DetermineRegistered(""))
     End Sub
 
     <Fact>
