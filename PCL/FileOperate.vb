@@ -9,7 +9,7 @@ Public Class FileOperate
     Public Shared Function ShellDelToRecycled(ByVal path As String, ByVal blnSilent As Boolean) As Boolean
         path = IO.Path.GetFullPath(path.Replace("\"c, IO.Path.DirectorySeparatorChar).TrimEnd(IO.Path.DirectorySeparatorChar))
         Dim isDir As Boolean = Directory.Exists(path)
-        If Not isDir AndAlso Not File.Exists(path) Then Throw New FileNotFoundException("找不到文件或文件夹：" & path, path)
+        If Not isDir AndAlso Not File.Exists(path) Then Return True
         Dim trash As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
         If trash = "" Then trash = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".local/share")
         trash = IO.Path.Combine(trash, "Trash")

@@ -61,6 +61,6 @@ Public Class MyClsAccessINI
                 lines(found.Key) = key & "=" & value
             End If
         End If
-        IO.File.WriteAllLines(file, lines, Encoding.Default)
+        IO.File.WriteAllLines(file, lines, New UTF8Encoding(False))     '不加 BOM
     End Sub
 End Class

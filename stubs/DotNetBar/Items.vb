@@ -119,6 +119,8 @@ Public Class BaseItem
 
     Friend Overridable Sub UpdateView()
         Dim t = TryCast(View, ToolStripItem), c = TryCast(View, Control)
+        ' Set from another thread (a scan thread): done on the control's own thread, as Windows does.
+        If t IsNot Nothing AndAlso t.Owner IsNot Nothing AndAlso t.Owner.IsHandleCreated AndAlso t.Owner.InvokeRequired Then t.Owner.BeginInvoke(New MethodInvoker(AddressOf UpdateView)) : Return
         If t IsNot Nothing Then
             If Not TypeOf t Is ToolStripControlHost Then t.Text = mText : t.Image = mImage
             t.Enabled = mEnabled : t.Visible = mVisible
