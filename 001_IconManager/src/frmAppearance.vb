@@ -71,7 +71,7 @@ Public Class frmAppearance
     ''' <summary>
     ''' Handles both boxes, so the preview follows edits to either spacing.
     ''' </summary>
-    Private Sub nudHorizontalSpacing_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudHorizontalSpacing.TextChanged, nudIconVerticalspacing.TextChanged
+    Private Sub nudHorizontalSpacing_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudHorizontalSpacing.ValueChanged, nudIconVerticalspacing.ValueChanged
         ListViewSetSpacing(livAppearance, nudHorizontalSpacing.Value, nudIconVerticalspacing.Value)
     End Sub
 

@@ -1,6 +1,7 @@
 ' Part of the stand-in Windows folder (bin/windows): writes the Win32 resource files (.res) that give the
-' stand-in explorer.exe and system32\shell32.dll their icons, each a blank 32×32 icon in its own icon
-' group, group ids 1 to count (icon index i is id i + 1, as in Windows' shell32.dll).
+' stand-in explorer.exe and system32\shell32.dll (and IconManager's FolderIcon.dll) their icons, each a
+' blank 32×32 icon in its own icon group, group ids 1 to count (icon index i is id i + 1, as in Windows'
+' shell32.dll).
 ' Run by windows.vbproj at build time: windows.exe file.res count [file.res count ...]
 Imports System.IO
 

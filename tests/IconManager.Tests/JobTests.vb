@@ -87,8 +87,8 @@ Public Class JobTests
             Assert.Equal(3, frm.livAppearance.Items.Count)
             Assert.Equal(New Size(48, 48), frm.livAppearance.LargeImageList.ImageSize)
             Assert.Equal(3, frm.livAppearance.LargeImageList.Images.Count)
-            frm.nudHorizontalSpacing.Value = 50
-            frm.nudIconVerticalspacing.Value = 60
+            TypeInto(frm.nudHorizontalSpacing, "50")
+            TypeInto(frm.nudIconVerticalspacing, "60")
             Answering(Sub() frm.btnApply.PerformClick(), Answer(DialogResult.OK))
             Assert.Equal({"48", "-1110", "-1260"}, {HKCU(Metrics, "Shell Icon Size"), HKCU(Metrics, "IconSpacing"), HKCU(Metrics, "IconVerticalSpacing")})
             frm.btnRestoreSpacing.PerformClick()

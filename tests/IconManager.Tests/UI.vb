@@ -47,6 +47,16 @@ Friend Module UI
                End Sub
     End Function
 
+    ''' <summary>Types text over a box's text, key by key, as a user would.</summary>
+    Friend Sub TypeInto(ByVal box As UpDownBase, ByVal text As String)
+        Dim edit As TextBox = box.Controls.OfType(Of TextBox)().Single()
+        box.Select(0, box.Text.Length)
+        Dim wndProc As MethodInfo = GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each c As Char In text
+            wndProc.Invoke(edit, New Object() {Message.Create(edit.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+        Next
+    End Sub
+
     Private Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) New Control() {x}.Concat(Descendants(x)))
     End Function
