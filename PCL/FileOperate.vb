@@ -26,16 +26,26 @@ Public Class FileOperate
         File.WriteAllText(IO.Path.Combine(trash, "info", name & ".trashinfo"), "[Trash Info]" & vbLf & _
             "Path=" & String.Join("/", path.Split("/"c).Select(Function(s) Uri.EscapeDataString(s))) & vbLf & _
             "DeletionDate=" & Now.ToString("yyyy-MM-ddTHH:mm:ss") & vbLf)
-        If Not isDir Then
-            File.Move(path, target)
-        Else
-            Try
-                Directory.Move(path, target)
-            Catch ex As IOException     '不在同一文件系统上：复制后删除
-                My.Computer.FileSystem.CopyDirectory(path, target)
-                Directory.Delete(path, True)
-            End Try
-        End If
+        Try
+            If Not isDir Then
+                File.Move(path, target)
+            Else
+                Try
+                    Directory.Move(path, target)
+                Catch ex As IOException     '不在同一文件系统上：复制后删除
+                    My.Computer.FileSystem.CopyDirectory(path, target)
+                    Directory.Delete(path, True)
+                End Try
+            End If
+        Catch
+            '移动失败：原位置上仍在的文件从回收站中取出其副本；回收站中不再留有副本时一并取出 .trashinfo
+            For Each copy As String In If(Directory.Exists(target), Directory.GetFiles(target, "*", SearchOption.AllDirectories), New String() {target})
+                If File.Exists(path & copy.Substring(target.Length)) Then File.Delete(copy)
+            Next
+            If Directory.Exists(target) AndAlso Directory.GetFiles(target, "*", SearchOption.AllDirectories).Length = 0 Then Directory.Delete(target, True)
+            If Not (File.Exists(target) OrElse Directory.Exists(target)) Then File.Delete(IO.Path.Combine(trash, "info", name & ".trashinfo"))
+            Throw
+        End Try
         Return Not (File.Exists(path) OrElse Directory.Exists(path))
     End Function
 End Class

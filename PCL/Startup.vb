@@ -60,9 +60,12 @@ Public Class MyClsDetermineRegister
         Using key As RegistryKey = ProgramKey(strProduct)
             If CheckLicence(CStr(key.GetValue("RegName", "")), CStr(key.GetValue("RegCode", ""))) Then Return "已注册"
             Dim firstRun As Date
-            If Not Date.TryParseExact(CStr(key.GetValue("FirstRun", "")), "yyyy-MM-dd", Nothing, Globalization.DateTimeStyles.None, firstRun) Then
+            '只有没有首次运行日期时才开始试用；有值但读不出日期时按过期处理
+            If key.GetValue("FirstRun") Is Nothing Then
                 firstRun = Date.Today
                 key.SetValue("FirstRun", firstRun.ToString("yyyy-MM-dd"))
+            ElseIf Not Date.TryParseExact(CStr(key.GetValue("FirstRun")), "yyyy-MM-dd", Nothing, Globalization.DateTimeStyles.None, firstRun) Then
+                Return "已过期"
             End If
             Dim days As Integer = TrialDays - CInt((Date.Today - firstRun).TotalDays)
             '首次运行日期在今天之后（改过日期或时钟）也按过期处理

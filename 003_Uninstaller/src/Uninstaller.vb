@@ -302,7 +302,7 @@ Public Class Uninstaller
                 For Each strSubKey In objRegistryKeyArr(ii).GetSubKeyNames
                     objRegistryKey = objRegistryKeyArr(ii).OpenSubKey(strSubKey)
                     IconFilePath = objRegistryKey.GetValue("ProductIcon", "")
-                    If IconFilePath <> "" AndAlso InStr(IconFilePath, classID) > 0 Then Return IconFilePath
+                    If IconFilePath <> "" AndAlso InStr(IconFilePath.ToUpper, classID.ToUpper) > 0 Then Return IconFilePath
                 Next
             End If
         Next

@@ -18,11 +18,11 @@ Public Class frmAnalyze
 
     Private Sub frmAnalyze_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If Not ScanThread Is Nothing Then
-            ' Waits, pumping messages, until the aborted scan thread reports Stopped, so the form
-            ' is not torn down while it runs.
+            ' Waits, pumping messages, until the aborted scan thread has ended, so the form is not
+            ' torn down while it runs.
             If ScanThread.ThreadState <> Threading.ThreadState.Stopped Then
                 ScanThread.Abort()
-                Do Until ScanThread.ThreadState = Threading.ThreadState.Stopped
+                Do While ScanThread.IsAlive
                     Application.DoEvents()
                 Loop
             End If
@@ -140,8 +140,8 @@ Public Class frmAnalyze
         Else
             btnAnalyze.Text = "分析"
             DotNetBarManager1.Bars("statusBar1").Items("LIStatus").Text = "正在停止线程，请等待..."
-            Application.DoEvents()
             ScanThread.Abort()
+            Application.DoEvents()
             ' After a stop, the partial results decide whether removing and select-all are
             ' offered.
             If livSummary.CheckedItems.Count > 0 Then

@@ -388,6 +388,7 @@ Public Class frmMain
         Next j
         If livUninstaller.SelectedItems.Count > 0 Then
             livUninstaller.SelectedItems.Item(0).Selected = False
+            ProSelectCount0()
         End If
         MessageBox.Show("未找到""" & EBTBIFind.TextBox.Text & """应用程序！", "信息", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub

@@ -130,7 +130,7 @@ Public Class DotNetBarManager
             Case "progressbar" : i = New ProgressBarItem
             Case Else : i = New ButtonItem
         End Select
-        i.Manager = Me : i.Name = If(x.@name, "") : i.Text = If(x.@text, "")
+        i.Name = If(x.@name, "") : i.Text = If(x.@text, "") : i.Manager = Me
         i.Enabled = x.@enabled <> "false" : i.Visible = x.@visible <> "false" : i.mChecked = x.@checked = "true"
         i.BeginGroup = x.@begingroup = "true" : i.Stretch = x.@stretch = "true" : i.Width = CInt(If(x.@width, "0"))
         i.SubItems.AddRange(x.Elements().Select(AddressOf MakeItem).ToArray())

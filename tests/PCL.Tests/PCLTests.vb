@@ -29,6 +29,8 @@ Public Class PCLTests
         Assert.Equal("已过期", MyClsDetermineRegister.DetermineRegistered(""))
         ProgramKey().SetValue("FirstRun", Date.Today.AddDays(10).ToString("yyyy-MM-dd"))
         Assert.Equal("已过期", MyClsDetermineRegister.DetermineRegistered(""))
+        ProgramKey().SetValue("FirstRun", "not-a-date")
+        Assert.Equal("已过期", MyClsDetermineRegister.DetermineRegistered(""))
     End Sub
 
     <Fact>

@@ -82,6 +82,7 @@ Public Class JobTests
                 Assert.Equal({"未找到""zzz""应用程序！"}, w.Messages)
             End Using
             Assert.Equal(0, f.livUninstaller.SelectedItems.Count)
+            Assert.False(f.DotNetBarManager1.GetItem("BIDetails").Enabled)
 
             For Each expected As String() In New String()() {New String() {"Alpha Editor", "Beta Tool", "Gamma Player"}, New String() {"Gamma Player", "Beta Tool", "Alpha Editor"}}
                 CallPrivate(f, "livUninstaller_ColumnClick", f.livUninstaller, New ColumnClickEventArgs(0))

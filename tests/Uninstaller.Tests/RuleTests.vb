@@ -124,4 +124,44 @@ Public Class RuleTests
             frmA.Dispose()
         End Try
     End Sub
+
+    ''' <summary>停止 and 关闭 come as a user's clicks do: as messages among the scan's rows.</summary>
+    <Fact>
+    Public Sub Analysis_StopShowsThePartialResult_ClosingDuringAScanOrAfterAStopReturns()
+        Dim dir As String = Path.Combine(NewTempDir, "ManyFiles")
+        Directory.CreateDirectory(dir)
+        For i As Integer = 1 To 2000
+            File.WriteAllText(Path.Combine(dir, "f" & i & ".txt"), "")
+        Next
+        SetPrograms({"ManyFiles", "DisplayName", "Many Files", "UninstallString", "/bin/true", "InstallLocation", dir})
+        Dim f As frmMain = OpenMain()
+        Try
+            SelectItem(f, "Many Files")
+            For Each stopFirst As Boolean In {True, False}
+                Dim frmA As New frmAnalyze, count As Integer = -1, statusText As String = ""
+                Dim user As New Threading.Thread(Sub()
+                                                     Do While frmA.livSummary.Items.Count = 0 : Threading.Thread.Sleep(20) : Loop
+                                                     frmA.BeginInvoke(New MethodInvoker(Sub()
+                                                                                            If stopFirst Then
+                                                                                                frmA.btnAnalyze.PerformClick()
+                                                                                                count = frmA.livSummary.Items.Count : statusText = Status(frmA.DotNetBarManager1.Bars)
+                                                                                            End If
+                                                                                            frmA.Close()
+                                                                                        End Sub))
+                                                 End Sub) With {.IsBackground = True}
+                frmA.Show()
+                user.Start()
+                Within30Seconds(Sub()
+                                    frmA.btnAnalyze.PerformClick()
+                                    WaitFor(Function() frmA.IsDisposed)
+                                End Sub)
+                If stopFirst Then
+                    Assert.InRange(count, 1, 1999)
+                    Assert.Equal("项目数：" & count, statusText)
+                End If
+            Next
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class

@@ -51,6 +51,21 @@ Module UI
         Loop
     End Sub
 
+    ''' <summary>Runs action on this thread, and fails the test if it has not returned after 30 s.</summary>
+    Public Sub Within30Seconds(ByVal action As Action)
+        Dim runner As Threading.Thread = Threading.Thread.CurrentThread, done As New Threading.ManualResetEvent(False)
+        Dim watchdog As New Threading.Thread(Sub() If Not done.WaitOne(30000) Then runner.Abort())
+        watchdog.Start()
+        Try
+            action()
+        Catch ex As Threading.ThreadAbortException
+            Threading.Thread.ResetAbort()
+            Throw New TimeoutException
+        Finally
+            done.Set()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' While it runs, each open form is passed to onForm on the UI thread (modal dialogs included);
     ''' message boxes are answered with answer and their text kept in Messages.
