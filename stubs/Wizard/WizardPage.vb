@@ -39,6 +39,12 @@ Public Class WizardPage
         End Set
     End Property
 
+    ''' <summary>
+    ''' The header text colour, kept for the band alone: the page's own controls keep their usual
+    ''' colours (Mono's list boxes would take their parent's ForeColor).
+    ''' </summary>
+    Public Shadows Property ForeColor As Color = SystemColors.ControlText
+
     Protected Overrides Sub OnResize(ByVal e As EventArgs)
         MyBase.OnResize(e)
         band.Width = Width
