@@ -59,12 +59,12 @@ Public Class MyClsDetermineRegister
     Public Shared Function DetermineRegistered(ByVal strProduct As String) As String
         Using key As RegistryKey = ProgramKey(strProduct)
             If CheckLicence(CStr(key.GetValue("RegName", "")), CStr(key.GetValue("RegCode", ""))) Then Return "已注册"
-            Dim firstRun As Date
+            Dim firstRun As Date, storedFirstRun As Object = key.GetValue("FirstRun")
             '只有没有首次运行日期时才开始试用；有值但读不出日期时按过期处理
-            If key.GetValue("FirstRun") Is Nothing Then
+            If storedFirstRun Is Nothing Then
                 firstRun = Date.Today
                 key.SetValue("FirstRun", firstRun.ToString("yyyy-MM-dd"))
-            ElseIf Not Date.TryParseExact(CStr(key.GetValue("FirstRun")), "yyyy-MM-dd", Nothing, Globalization.DateTimeStyles.None, firstRun) Then
+            ElseIf Not Date.TryParseExact(CStr(storedFirstRun), "yyyy-MM-dd", Nothing, Globalization.DateTimeStyles.None, firstRun) Then
                 Return "已过期"
             End If
             Dim days As Integer = TrialDays - CInt((Date.Today - firstRun).TotalDays)
