@@ -16,8 +16,17 @@ Module AppShutdown
         ' The wizard's six shutdown types, as ShutDownCommand.exe takes them.
         cboType.Items.AddRange(New Object() {"关闭电源", "关闭系统", "待机", "休眠", "注销", "重新启动"})
         cboType.SelectedIndex = 0
-        Dim apps() As Process = Process.GetProcesses().OrderBy(Function(p) p.ProcessName).ToArray()
-        lstApps.Items.AddRange(apps.Select(Function(p) p.ProcessName & " (" & p.Id & ")").ToArray())
+        ' Each name is read once; a process that has ended since the listing has none and is left out.
+        Dim listed As New List(Of KeyValuePair(Of String, Process))
+        For Each p As Process In Process.GetProcesses()
+            Try
+                listed.Add(New KeyValuePair(Of String, Process)(p.ProcessName & " (" & p.Id & ")", p))
+            Catch ex As InvalidOperationException
+            End Try
+        Next
+        listed = listed.OrderBy(Function(a) a.Key).ToList()
+        Dim apps() As Process = listed.Select(Function(a) a.Value).ToArray()
+        lstApps.Items.AddRange(listed.Select(Function(a) a.Key).ToArray())
 
         Dim timer As New Timer With {.Interval = 500}
         Dim watched As Process = Nothing
