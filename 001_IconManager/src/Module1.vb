@@ -39,14 +39,16 @@ Module Module1
         myKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop\WindowMetrics", True)
         Disp0 = myKey.GetValue("Shell Icon Size")
         Application.DoEvents()
-        ' The size is bumped by one and broadcast, then the old value is written back and
-        ' broadcast again, so the desktop rebuilds its icons at the user's size. Disp0 must parse
-        ' as 0–255 or CByte throws; "32" goes to "33" and back.
-        myKey.SetValue("Shell Icon Size", CStr(CByte(Disp0) + 1))
+        ' The size is bumped by one and broadcast, then the old value is written back (or removed
+        ' again when there was none, Windows' default of 32) and broadcast again, so the desktop
+        ' rebuilds its icons at the user's size. Disp0 must parse as 0–255 or CByte throws; "32"
+        ' goes to "33" and back.
+        myKey.SetValue("Shell Icon Size", CStr(CByte(If(Disp0, "32")) + 1))
    
         SendMessage(HWND_BROADCAST, WM_SETTINGCHANGE, 0, 0)
-        myKey.SetValue("Shell Icon Size", Disp0)
+        If Disp0 Is Nothing Then myKey.DeleteValue("Shell Icon Size") Else myKey.SetValue("Shell Icon Size", Disp0)
         SendMessage(HWND_BROADCAST, WM_SETTINGCHANGE, 0, 0)
+        myKey.Close()
     End Sub
 
     ''' <summary>

@@ -202,9 +202,10 @@ Module Module2
         Try
             objRK = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\DriveIcons\" + Name(0) + "\DefaultIcon", True)
         Catch
+            objRK = Nothing
         End Try
         If objRK Is Nothing Then
-            objRK = Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\DriveIcons\" + Name(0) + "\DefaultIcon")
+            Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\DriveIcons\" + Name(0) + "\DefaultIcon").Close()
             objRK = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\DriveIcons\" + Name(0) + "\DefaultIcon", True)
         End If
         objRK.SetValue("", iconFile + "," + iconIndex)

@@ -122,6 +122,7 @@ Public Class frmCustomExplorer
             End If
             If Not myIcon Is Nothing Then
                 ilCustomDrive.Images.Add(myIcon)
+                myIcon.Dispose()
             Else
                 ' If no icon could be extracted, the first image of ilExpDrv is used instead.
                 ilCustomDrive.Images.Add(ilExpDrv.Images(0))
@@ -184,7 +185,8 @@ Public Class frmCustomExplorer
             If livCustomDrive.SelectedItems.Item(0).SubItems(8).Text = "true" Then
                 livCustomDrive.SelectedItems.Item(0).SubItems(3).Text = tmpFile
                 livCustomDrive.SelectedItems.Item(0).SubItems(4).Text = CStr(index)
-                ilCustomDrive.Images.Add(myIcon)
+                ' As at load, a file and index that give no icon show the first image of ilExpDrv.
+                If myIcon Is Nothing Then ilCustomDrive.Images.Add(ilExpDrv.Images(0)) Else ilCustomDrive.Images.Add(myIcon)
                 System.Windows.Forms.Application.DoEvents()
                 ' The image index is cleared and then set again, with DoEvents in between, so the
                 ' list view redraws the item with the new image.
@@ -195,13 +197,14 @@ Public Class frmCustomExplorer
             End If
 
 
-            ' Picking exactly the default file and index clears the pending flag, so Apply leaves
-            ' this drive as it is.
+            ' Picking exactly the default file and index clears the custom file and index, as
+            ' RestoreDefaultIcon does, so Apply deletes a stored custom setting of this drive.
             If (livCustomDrive.SelectedItems.Item(0).SubItems(3).Text = livCustomDrive.SelectedItems.Item(0).SubItems(5).Text) And (livCustomDrive.SelectedItems.Item(0).SubItems(4).Text = livCustomDrive.SelectedItems.Item(0).SubItems(6).Text) Then
-                livCustomDrive.SelectedItems.Item(0).SubItems(8).Text = "false"
+                livCustomDrive.SelectedItems.Item(0).SubItems(3).Text = ""
+                livCustomDrive.SelectedItems.Item(0).SubItems(4).Text = ""
             End If
 
-            myIcon.Dispose()
+            If Not myIcon Is Nothing Then myIcon.Dispose()
             proCustomBtnEnable()
         End If
 
@@ -231,6 +234,7 @@ Public Class frmCustomExplorer
 
         Dim myIcon As Icon = MyClsIcon.ExtractIcons(mListViewItem.SubItems(5).Text, mListViewItem.SubItems(6).Text)
         ilCustomDrive.Images.Add(myIcon)
+        myIcon.Dispose()
         System.Windows.Forms.Application.DoEvents()
         mListViewItem.ImageIndex = -1
         System.Windows.Forms.Application.DoEvents()

@@ -118,12 +118,12 @@ Partial Public Class frmFolderChange
     Private Sub previewImage(ByVal imagePath As String, ByVal pictureBoxName As PictureBox)
         Try
             pictureBoxName.Image = Nothing
-            ' Loading through a stream that this method closes leaves no handle open here. That
-            ' matters because proSettings may later overwrite folder.jpg. Any failure, including
-            ' an empty path, leaves the box blank.
-            Dim fs As New FileStream(imagePath, FileMode.Open, FileAccess.Read)
+            ' The file is read whole into memory, so no handle on it stays open here, even when it
+            ' is no picture. That matters because proSettings may later overwrite folder.jpg. The
+            ' image keeps its memory stream for its whole life. Any failure, including an empty
+            ' path, leaves the box blank.
+            Dim fs As New MemoryStream(File.ReadAllBytes(imagePath))
             pictureBoxName.Image = Image.FromStream(fs)
-            fs.Close()
             Application.DoEvents()
         Catch
         End Try

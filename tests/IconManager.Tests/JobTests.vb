@@ -10,6 +10,8 @@ Public Class JobTests
     <Fact>
     Public Sub Job1_DesktopItemsAndFirstIconAreSavedAndShownAgain()
         ClearIconKeys()
+        ' Windows' default: no icon size of the user's own, which the refresh leaves as it is.
+        Registry.CurrentUser.CreateSubKey(Metrics).DeleteValue("Shell Icon Size", False)
         Using frm As New frmTweak
             frm.Show()
             Assert.Equal({"我的电脑", "我的文档", "网上邻居", "Internet Explorer"}, frm.livDesktopSystemIcon.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
@@ -23,6 +25,7 @@ Public Class JobTests
         Assert.Equal(1, HKCU(panel, MyDocuments))
         Assert.Equal(0, HKCU(panel, MyComputer))
         Assert.Equal(&H48, HKCU(ExplorerKey & "\CLSID\" & MyDocuments, "SortOrderIndex"))
+        Assert.Null(HKCU(Metrics, "Shell Icon Size"))
         Using frm As New frmTweak
             frm.Show()
             Assert.False(frm.livDesktopSystemIcon.Items(1).Checked)
@@ -130,6 +133,18 @@ Public Class JobTests
             Click(frm, "biDriveDefault")
             Answering(Sub() Click(frm, "btnApply"), Answer(DialogResult.OK))
             Assert.Null(Registry.LocalMachine.OpenSubKey(DriveIcons & "\C"))
+            ' Picking the default icon again also deletes a stored one.
+            Answering(Sub() Click(frm, "biDriveChange"), Pick(5))
+            Answering(Sub() Click(frm, "btnApply"), Answer(DialogResult.OK))
+            Answering(Sub() Click(frm, "biDriveChange"), Pick(8))
+            Answering(Sub() Click(frm, "btnApply"), Answer(DialogResult.OK))
+            Assert.Null(Registry.LocalMachine.OpenSubKey(DriveIcons & "\C"))
+            ' A file typed into the picker that gives no icon shows the list's own drive image.
+            Answering(Sub() Click(frm, "biDriveChange"), Sub(f)
+                                                             f.Controls.OfType(Of TextBox)().Single().Text = "missing.dll"
+                                                             Pick(0)(f)
+                                                         End Sub)
+            Assert.Equal("missing.dll", frm.livCustomDrive.Items(0).SubItems(3).Text)
         End Using
     End Sub
 
@@ -137,6 +152,7 @@ Public Class JobTests
     Public Sub Job5_FolderSettingsAreReadFromAndWrittenToDesktopIni()
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "folder.jpg"), "no picture")
         File.WriteAllText(Path.Combine(folder, "desktop.ini"), "[.ShellClassInfo]" & vbCrLf & "Infotip=旧提示" & vbCrLf &
                           "[{BE098140-A513-11D0-A3A4-00C04FD706EC}]" & vbCrLf & "IconArea_Text=0x00FF8000" & vbCrLf)
         Using explorer As New frmCustomExplorer
@@ -154,7 +170,12 @@ Public Class JobTests
                 Assert.Equal(Environment.GetEnvironmentVariable("WINDIR") & "\web\wallpaper", initialDir)
                 frm.txtNote.Text = "新提示"
                 frm.lblFontCol.ForeColor = Color.FromArgb(18, 52, 86)
+                ' A new picture replaces a folder.jpg that the preview could not show.
+                Dim picture As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()), bmp As New Bitmap(4, 4)
+                bmp.Save(picture, Imaging.ImageFormat.Jpeg)
+                GetType(frmFolderChange).GetField("strThumPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, picture)
                 Answering(Sub() frm.btnApply.PerformClick(), Answer(DialogResult.No))
+                Assert.Equal(File.ReadAllBytes(picture), File.ReadAllBytes(Path.Combine(folder, "folder.jpg")))
             End Using
             Dim ini As String = Path.Combine(folder, "desktop.ini")
             Assert.Equal("新提示", PCL.MyClsAccessINI.INIRead(ini, ".ShellClassInfo", "Infotip"))
