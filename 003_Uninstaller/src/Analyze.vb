@@ -247,7 +247,7 @@ Public Class Analyze
                             Try
                                 ' A key that cannot be opened throws here or in the recursive
                                 ' call, and the Catch skips only that branch.
-                                MainKey.OpenSubKey(strSubKey)
+                                MainKey.OpenSubKey(strSubKey).Close()
                                 ScanRegistry(MainKey, strSubKey, IsOnlyGetSubKey)
                             Catch ex As Exception
 
@@ -261,6 +261,7 @@ Public Class Analyze
         Catch ex As Exception
 
         End Try
+        If reg IsNot MainKey AndAlso reg IsNot Nothing Then reg.Close()
     End Sub
 
     ''' <summary>
@@ -338,10 +339,10 @@ Public Class Analyze
     Private Function GetDirParent(ByVal DirName As String) As String
 
         Try
-            ' DirName is returned only when its parent's path contains "\程序". Any exception gives
-            ' "".
+            ' DirName is returned only when its parent's path contains "\程序"; otherwise the parent
+            ' is tried. Any exception gives "".
             If (InStr((Directory.GetParent(DirName)).ToString, "\程序") = 0) Then
-                GetDirParent(Directory.GetParent(DirName).ToString)
+                Return GetDirParent(Directory.GetParent(DirName).ToString)
             Else
                 Return DirName
             End If

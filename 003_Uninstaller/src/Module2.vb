@@ -63,7 +63,10 @@ Module Module2
                 Application.DoEvents()
                 Try
 
-                    Shell("regedit.exe /s """ + RegFileName + """", vbNormalFocus, True)
+                    ' regedit ends with a non-zero code when it could not import the file.
+                    Dim objRegedit As Process = Process.Start("regedit.exe", "/s """ + RegFileName + """")
+                    objRegedit.WaitForExit()
+                    If objRegedit.ExitCode <> 0 Then Throw New IO.IOException(RegFileName)
                     MessageBox.Show("已成功还原注册表！", "完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     StatusBar("statusBar1").Items("LIStatus").Text = "已成功还原注册表！"
 

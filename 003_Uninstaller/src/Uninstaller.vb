@@ -123,6 +123,7 @@ Public Class Uninstaller
             Catch ex As Exception
 
             End Try
+            If objSubRK IsNot Nothing Then objSubRK.Close()
             ' Keeps the window responsive during the long registry scan.
             Application.DoEvents()
         Next
@@ -194,21 +195,22 @@ Public Class Uninstaller
             ' Help, about and update links, in that order. A missing value shows "[无信息]".
             Dim strArr(2) As String
             Dim objRegistryKey As RegistryKey = objRK.OpenSubKey(subKeyName)
-            If objRK.OpenSubKey(subKeyName).GetValue("HelpLink", "") <> "" Then
-                strArr(0) = objRK.OpenSubKey(subKeyName).GetValue("HelpLink")
+            If objRegistryKey.GetValue("HelpLink", "") <> "" Then
+                strArr(0) = objRegistryKey.GetValue("HelpLink")
             Else
                 strArr(0) = "[无信息]"
             End If
-            If objRK.OpenSubKey(subKeyName).GetValue("URLInfoAbout", "") <> "" Then
-                strArr(1) = objRK.OpenSubKey(subKeyName).GetValue("URLInfoAbout")
+            If objRegistryKey.GetValue("URLInfoAbout", "") <> "" Then
+                strArr(1) = objRegistryKey.GetValue("URLInfoAbout")
             Else
                 strArr(1) = "[无信息]"
             End If
-            If objRK.OpenSubKey(subKeyName).GetValue("URLUpdateInfo", "") <> "" Then
-                strArr(2) = objRK.OpenSubKey(subKeyName).GetValue("URLUpdateInfo")
+            If objRegistryKey.GetValue("URLUpdateInfo", "") <> "" Then
+                strArr(2) = objRegistryKey.GetValue("URLUpdateInfo")
             Else
                 strArr(2) = "[无信息]"
             End If
+            objRegistryKey.Close()
             Return strArr
         End Get
     End Property
@@ -484,6 +486,7 @@ Public Class Uninstaller
 
     '关闭注册表
     Public Sub CloseReg()
+        objRK.Close()
         Registry.ClassesRoot.Close()
         Registry.LocalMachine.Close()
         Registry.CurrentUser.Close()

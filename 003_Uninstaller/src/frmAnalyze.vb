@@ -192,6 +192,7 @@ Public Class frmAnalyze
                 Try
                     PCL.RegistryJump.RegEditJump(livSummary.SelectedItems(0).Text, "")
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End Try
             Case "文件信息", "开始菜单", "快捷方式"
                 Try

@@ -188,15 +188,19 @@ Public Class frmMain
         End Select
     End Sub
     '获取已安装程序大小
-    Private Sub GetAppSize()
+    Private Sub GetAppSize(ByVal items() As ListViewItem)
         ' Column layout: 0 name, 1 size, 2 install date, 3 uninstall command, 4 subkey, 5 install
-        ' directory, 6 file name.
-        For Each LI As ListViewItem In livUninstaller.Items
+        ' directory, 6 file name. Runs on getAppSizeThread over the rows listed when it started;
+        ' each size is written into its row on the form's own thread.
+        For Each LI As ListViewItem In items
             ' Errors are swallowed per item so one bad entry leaves the remaining sizes to be
             ' filled in.
             Try
-                LI.SubItems(1).Text = objUninstaller.GetAppSize(LI.SubItems(4).Text, LI.SubItems(5).Text)
-                Application.DoEvents()
+                Dim size As String = objUninstaller.GetAppSize(LI.SubItems(4).Text, LI.SubItems(5).Text)
+                Invoke(New MethodInvoker(Sub()
+                                             LI.SubItems(1).Text = size
+                                             Application.DoEvents()
+                                         End Sub))
             Catch ex As Exception
 
             End Try
@@ -232,7 +236,7 @@ Public Class frmMain
             ' GetUnistallItems put there.
             getAppSizeThread = New Thread(AddressOf GetAppSize)
             getAppSizeThread.IsBackground = True
-            getAppSizeThread.Start()
+            getAppSizeThread.Start(livUninstaller.Items.Cast(Of ListViewItem)().ToArray())
         Catch ex As Exception
 
         End Try
@@ -370,9 +374,9 @@ Public Class frmMain
         ' first one.
         Static i As Int16 = -1
         Dim j As Int16
-        ' Count + 1 passes test every item once after wrapping. Example: 5 items, last match at 3,
-        ' checks 4, 0, 1, 2, 3, 4.
-        For j = 0 To livUninstaller.Items.Count
+        ' Count passes test every item once after wrapping, none with an empty list. Example: 5
+        ' items, last match at 3, checks 4, 0, 1, 2, 3.
+        For j = 0 To livUninstaller.Items.Count - 1
             i += 1
             If i >= livUninstaller.Items.Count Then
                 i = 0
@@ -407,10 +411,9 @@ Public Class frmMain
         Try
             Directory.CreateDirectory(Application.StartupPath & "\Backup")
             Application.DoEvents()
-            ' The original file is copied to Backup before any edit, and EBBIRestoreComponent
-            ' copies it back; running this twice overwrites that backup with the already edited
-            ' file.
-            File.Copy(winPath & "\inf\sysoc.inf", Application.StartupPath & "\Backup\sysoc.inf", True)
+            ' The original file is copied to Backup before the first edit, and EBBIRestoreComponent
+            ' copies it back; running this again keeps that backup.
+            If Not File.Exists(Application.StartupPath & "\Backup\sysoc.inf") Then File.Copy(winPath & "\inf\sysoc.inf", Application.StartupPath & "\Backup\sysoc.inf", True)
             Dim i As String = PCL.MyClsAccessINI.INIRead(winPath & "\inf\sysoc.inf", "Components")
             ' The code expects the key names of the Components section as one string separated by
             ' null characters.
@@ -422,9 +425,9 @@ Public Class frmMain
                     Dim n = j.Replace("hide", "")
                     PCL.MyClsAccessINI.INIWrite(winPath & "\inf\sysoc.inf", "Components", str, n)
                 End If
-                '大写
-                If InStr(j, "HIDE") Then
-                    Dim m = j.Replace("HIDE", "")
+                '大写及大小写混合：由原值去掉任何大小写的 hide，覆盖上面的写入
+                If InStr(j, "HIDE", CompareMethod.Text) Then
+                    Dim m = Replace(j, "HIDE", "", Compare:=CompareMethod.Text)
                     PCL.MyClsAccessINI.INIWrite(winPath & "\inf\sysoc.inf", "Components", str, m)
                 End If
             Next

@@ -1,6 +1,6 @@
 ' Stand-in for Windows' registry editor (regedit.exe), working on Mono's registry:
 '   regedit /e file   exports every hive to a .reg text file in regedit's format (Version 5.00, UTF-16)
-'   regedit /s file   imports a .reg file (Version 5.00 or REGEDIT4) without asking
+'   regedit /s file   imports a .reg file (Version 5.00 or REGEDIT4) without asking; exit code 1 for any other file
 '   regedit           opens a window on the key stored in LastKey
 '                     (HKCU\Software\Microsoft\Windows\CurrentVersion\Applets\Regedit), with its subkeys and values
 Imports System.Text.RegularExpressions
@@ -65,6 +65,8 @@ Module Regedit
 #Region "导入"
     Private Sub Import(ByVal file As String)
         Dim lines() As String = IO.File.ReadAllLines(file)
+        '不是注册表脚本的文件不导入，以退出码 1 结束（文件不存在时同样以异常结束）
+        If lines.Length = 0 OrElse (lines(0).Trim <> "REGEDIT4" AndAlso lines(0).Trim <> "Windows Registry Editor Version 5.00") Then Environment.Exit(1)
         Dim textEncoding As Encoding = If(lines.Length > 0 AndAlso lines(0).Trim = "REGEDIT4", Encoding.Default, Encoding.Unicode)
         Dim key As RegistryKey = Nothing
         Dim line As String = ""

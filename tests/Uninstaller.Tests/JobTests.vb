@@ -88,6 +88,12 @@ Public Class JobTests
                 CallPrivate(f, "livUninstaller_ColumnClick", f.livUninstaller, New ColumnClickEventArgs(0))
                 Assert.Equal(expected, Names(f.livUninstaller))
             Next
+
+            SetPrograms() : ClickItem(f, "BIRefresh") : WaitList(f)
+            Using w As New Watcher(DialogResult.OK)
+                CallPrivate(f, "EBBIFind_Click", Nothing, EventArgs.Empty)
+                Assert.Equal({"未找到""zzz""应用程序！"}, w.Messages)
+            End Using
         Finally
             f.Dispose()
         End Try
@@ -260,6 +266,15 @@ Public Class JobTests
             End Using
             WaitList(g)
             Assert.Equal({"Alpha Editor", "Restored App"}, Names(g.livUninstaller))
+            'a file that is no registry script is not imported, and that is said
+            Dim notes As String = Path.Combine(dir, "notes.reg")
+            File.WriteAllText(notes, "[HKEY_CURRENT_USER\Software\Notes]")
+            Using w As New Watcher(DialogResult.OK, Sub(frm)
+                                                        If frm.Visible AndAlso frm.Text = "还原注册表" Then ChooseFile(g.OpenFileDialog1, notes)
+                                                    End Sub)
+                ClickItem(g, "BIRestoreRegistry")
+                Assert.Equal({"未能还原注册表！"}, w.Messages)
+            End Using
         Finally
             g.Dispose()
         End Try
