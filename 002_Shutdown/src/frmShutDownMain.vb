@@ -122,6 +122,7 @@ Public Class frmShutDownMain
             objTask = objTS.OpenTask(TaskFile)
             TaskInfo(1) = objTask.NextRunTime
             TaskInfo(2) = objTask.ApplicationName
+            objTask.Close()
             Item = New System.Windows.Forms.ListViewItem(TaskInfo)
             Icon = PCL.MyClsIcon.GetDefaultIcon(TaskInfo(2), PCL.MyClsIcon.IconSize.Small, "")
             If Icon IsNot Nothing Then
@@ -150,6 +151,7 @@ Public Class frmShutDownMain
             For Each TaskTrigger In objTask.Triggers
                 lblTaskSettings.Text &= TaskTrigger.ToString & System.Environment.NewLine
             Next
+            objTask.Close()
         Else
             btnRun.Enabled = False
             btnDelTask.Enabled = False
@@ -161,6 +163,7 @@ Public Class frmShutDownMain
             objTask = objTS.OpenTask(livTaskList.SelectedItems(0).Text + ".job")
             System.Windows.Forms.Application.DoEvents()
             objTask.Run()
+            objTask.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "错误", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -399,7 +402,7 @@ Public Class frmShutDownMain
             If chkTipSTSec.Checked Then
                 ' The trigger is moved earlier by the warning seconds, and the same count is
                 ' passed to the command. For example, 22:00 with 180 gives a trigger at 21:57 and
-                ' parameters "<type> 180". The picker value itself is changed.
+                ' parameters "<type> 180". The picker is set back once the triggers are made.
                 DateTimePicker1.Value = DateTimePicker1.Value.Subtract(TimeSpan.FromSeconds(nudTipSTSec.Value))
                 objTask.Parameters = strSTType & " " & nudTipSTSec.Value
             Else
@@ -450,8 +453,10 @@ Public Class frmShutDownMain
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' The task already exists after CreateTask, so on any failure it is deleted and no
             ' half-configured job is left behind.
+            objTask.Close()
             objTS.DeleteTask(txtTaskName.Text)
         End Try
+        If strType = "关机" AndAlso chkTipSTSec.Checked Then DateTimePicker1.Value = DateTimePicker1.Value.AddSeconds(nudTipSTSec.Value)
         Me.Cursor = Cursors.Default
 
     End Sub
