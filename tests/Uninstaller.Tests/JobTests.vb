@@ -256,25 +256,21 @@ Public Class JobTests
         File.WriteAllText(restore, "Windows Registry Editor Version 5.00" & vbCrLf & vbCrLf &
                           "[HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\Restored]" & vbCrLf &
                           """DisplayName""=""Restored App""" & vbCrLf & """UninstallString""=""/bin/true""" & vbCrLf)
+        'a file that is no registry script is not imported, and that is said
+        Dim notes As String = Path.Combine(dir, "notes.reg")
+        File.WriteAllText(notes, "[HKEY_CURRENT_USER\Software\Notes]")
         Dim g As frmMain = OpenMain()
         Try
-            Using w As New Watcher(DialogResult.OK, Sub(frm)
-                                                        If frm.Visible AndAlso frm.Text = "还原注册表" Then ChooseFile(g.OpenFileDialog1, restore)
-                                                    End Sub)
-                ClickItem(g, "BIRestoreRegistry")
-                Assert.Equal({"已成功还原注册表！"}, w.Messages)
-            End Using
-            WaitList(g)
-            Assert.Equal({"Alpha Editor", "Restored App"}, Names(g.livUninstaller))
-            'a file that is no registry script is not imported, and that is said
-            Dim notes As String = Path.Combine(dir, "notes.reg")
-            File.WriteAllText(notes, "[HKEY_CURRENT_USER\Software\Notes]")
-            Using w As New Watcher(DialogResult.OK, Sub(frm)
-                                                        If frm.Visible AndAlso frm.Text = "还原注册表" Then ChooseFile(g.OpenFileDialog1, notes)
-                                                    End Sub)
-                ClickItem(g, "BIRestoreRegistry")
-                Assert.Equal({"未能还原注册表！"}, w.Messages)
-            End Using
+            For Each attempt As String() In {New String() {restore, "已成功还原注册表！"}, New String() {notes, "未能还原注册表！"}}
+                Using w As New Watcher(DialogResult.OK, Sub(frm)
+                                                            If frm.Visible AndAlso frm.Text = "还原注册表" Then ChooseFile(g.OpenFileDialog1, attempt(0))
+                                                        End Sub)
+                    ClickItem(g, "BIRestoreRegistry")
+                    Assert.Equal({attempt(1)}, w.Messages)
+                End Using
+                WaitList(g)
+                Assert.Equal({"Alpha Editor", "Restored App"}, Names(g.livUninstaller))
+            Next
         Finally
             g.Dispose()
         End Try
