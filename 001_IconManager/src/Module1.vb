@@ -34,19 +34,19 @@ Module Module1
     Public Const HWND_BROADCAST As Int32 = &HFFFF '广播消息
 	
     Public Sub rebuidIcon()
-        Dim Disp0 As String
+        Dim strOldSize As String
         Dim myKey As RegistryKey
         myKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop\WindowMetrics", True)
-        Disp0 = myKey.GetValue("Shell Icon Size")
+        strOldSize = myKey.GetValue("Shell Icon Size")
         Application.DoEvents()
         ' The size is bumped by one and broadcast, then the old value is written back (or removed
         ' again when there was none, Windows' default of 32) and broadcast again, so the desktop
-        ' rebuilds its icons at the user's size. Disp0 must parse as 0–255 or CByte throws; "32"
-        ' goes to "33" and back.
-        myKey.SetValue("Shell Icon Size", CStr(CByte(If(Disp0, "32")) + 1))
+        ' rebuilds its icons at the user's size. strOldSize must parse as 0–255 or CByte throws;
+        ' "32" goes to "33" and back.
+        myKey.SetValue("Shell Icon Size", CStr(CByte(If(strOldSize, "32")) + 1))
    
         SendMessage(HWND_BROADCAST, WM_SETTINGCHANGE, 0, 0)
-        If Disp0 Is Nothing Then myKey.DeleteValue("Shell Icon Size") Else myKey.SetValue("Shell Icon Size", Disp0)
+        If strOldSize Is Nothing Then myKey.DeleteValue("Shell Icon Size") Else myKey.SetValue("Shell Icon Size", strOldSize)
         SendMessage(HWND_BROADCAST, WM_SETTINGCHANGE, 0, 0)
         myKey.Close()
     End Sub

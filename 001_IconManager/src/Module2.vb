@@ -74,8 +74,7 @@ Module Module2
     End Function
 
     Private Function splitPathIndex(ByVal PathIndex As String) As String()
-        Dim tmpName As String = PathIndex
-        Dim tmparr() As String = tmpName.Split(New Char() {","c})
+        Dim tmparr() As String = PathIndex.Split(New Char() {","c})
         If tmparr.Length = 2 Then
             If tmparr(1)(0) = "-"c Then
                 ' "shell32.dll,-5" gives {"shell32.dll", "4"}: the minus is dropped and one is

@@ -17,8 +17,8 @@ Public Class frmAppearance
             Dim XSpacing As Integer
             Dim YSpacing As Integer
             Dim R As Integer
-            R = SystemParametersInfo(13, 0, XSpacing, 0)
-            R = SystemParametersInfo(13, XSpacing, 0L, 3)
+            R = SystemParametersInfo(SPI_ICONHORIZONTALSPACING, 0, XSpacing, 0)
+            R = SystemParametersInfo(SPI_ICONHORIZONTALSPACING, XSpacing, 0L, 3)
             If R Then
                 ' NumericUpDown throws outside its 1..200 range, so any other value, including 0
                 ' or negative, is shown as 200.
@@ -71,7 +71,7 @@ Public Class frmAppearance
     ''' <summary>
     ''' Handles both boxes, so the preview follows edits to either spacing.
     ''' </summary>
-    Private Sub nudHorizontalSpacing_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudHorizontalSpacing.ValueChanged, nudIconVerticalspacing.ValueChanged
+    Private Sub nudHorizontalSpacing_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudHorizontalSpacing.ValueChanged, nudIconVerticalspacing.ValueChanged
         ListViewSetSpacing(livAppearance, nudHorizontalSpacing.Value, nudIconVerticalspacing.Value)
     End Sub
 

@@ -84,24 +84,22 @@ Public Class frmCustomExplorer
         ' file and index ("" when none), 5 and 6 are the default icon file and index, 7 is unused,
         ' and 8 is "true" when Apply still has to write this row.
         Dim arrDriveinfo(8) As String
-        Dim arrCustomDriveIconInfo() As String
+        Dim arrDefaultDriveIconInfo() As String
         Dim sDrive As String
         Dim myIcon As Icon
         Dim lvItem As ListViewItem
         Dim arrIconInfo(1) As String
         cursor = Cursors.WaitCursor
 
-        arrCustomDriveIconInfo = New String(1) {}
-
         For Each sDrive In Environment.GetLogicalDrives()
             arrDriveinfo(0) = sDrive.Substring(0, 2)
             arrDriveinfo(1) = ""
             arrDriveinfo(2) = ""
 
-            arrCustomDriveIconInfo = getDefaultDriveIconInfo(arrDriveinfo(0))
+            arrDefaultDriveIconInfo = getDefaultDriveIconInfo(arrDriveinfo(0))
 
-            arrDriveinfo(5) = arrCustomDriveIconInfo(0)
-            arrDriveinfo(6) = arrCustomDriveIconInfo(1)
+            arrDriveinfo(5) = arrDefaultDriveIconInfo(0)
+            arrDriveinfo(6) = arrDefaultDriveIconInfo(1)
             arrDriveinfo(7) = ""
             arrDriveinfo(8) = "false"
 
@@ -162,8 +160,6 @@ Public Class frmCustomExplorer
         ' The dialog edits the path in sb in place. A return of 0 means the user cancelled, so
         ' nothing changes.
         Dim ret As Integer = MyClsIcon.PickIconDlg(Me.Handle, sb, sb.Capacity, index)
-        Dim tmpFile As String
-        tmpFile = sb.ToString
         file = sb.ToString
         If ret <> 0 Then
 
@@ -172,18 +168,18 @@ Public Class frmCustomExplorer
             ' which is the custom icon if set, otherwise the default.
             If livCustomDrive.SelectedItems.Item(0).SubItems(3).Text = "" Then
 
-                If (livCustomDrive.SelectedItems.Item(0).SubItems(5).Text <> tmpFile) Or (livCustomDrive.SelectedItems.Item(0).SubItems(6).Text <> CStr(index)) Then
+                If (livCustomDrive.SelectedItems.Item(0).SubItems(5).Text <> file) Or (livCustomDrive.SelectedItems.Item(0).SubItems(6).Text <> CStr(index)) Then
                     livCustomDrive.SelectedItems.Item(0).SubItems(8).Text = "true"
                 End If
 
             Else
-                If (livCustomDrive.SelectedItems.Item(0).SubItems(3).Text <> tmpFile) Or (livCustomDrive.SelectedItems.Item(0).SubItems(4).Text <> CStr(index)) Then
+                If (livCustomDrive.SelectedItems.Item(0).SubItems(3).Text <> file) Or (livCustomDrive.SelectedItems.Item(0).SubItems(4).Text <> CStr(index)) Then
                     livCustomDrive.SelectedItems.Item(0).SubItems(8).Text = "true"
                 End If
             End If
 
             If livCustomDrive.SelectedItems.Item(0).SubItems(8).Text = "true" Then
-                livCustomDrive.SelectedItems.Item(0).SubItems(3).Text = tmpFile
+                livCustomDrive.SelectedItems.Item(0).SubItems(3).Text = file
                 livCustomDrive.SelectedItems.Item(0).SubItems(4).Text = CStr(index)
                 ' As at load, a file and index that give no icon show the first image of ilExpDrv.
                 If myIcon Is Nothing Then ilCustomDrive.Images.Add(ilExpDrv.Images(0)) Else ilCustomDrive.Images.Add(myIcon)

@@ -163,12 +163,10 @@ Partial Public Class frmFolderChange
     Private Function GetFontColor(ByVal HexColor As String) As System.Drawing.Color
         Try
             Dim r, g, b As Integer
-            r = CInt("&H" & HexColor.Substring(4, 2))
+            b = CInt("&H" & HexColor.Substring(4, 2))
             g = CInt("&H" & HexColor.Substring(6, 2))
-            b = CInt("&H" & HexColor.Substring(8, 2))
-            ' The variable named r holds blue and the one named b holds red, so this call gets
-            ' red, green and blue in the right order.
-            GetFontColor = System.Drawing.Color.FromArgb(b, g, r)
+            r = CInt("&H" & HexColor.Substring(8, 2))
+            GetFontColor = System.Drawing.Color.FromArgb(r, g, b)
         Catch ex As Exception
         End Try
     End Function
@@ -209,10 +207,10 @@ Partial Public Class frmFolderChange
         INIWrite(desktopiniPath, ".ShellClassInfo", "IconFile", strIconPath)
         INIWrite(desktopiniPath, ".ShellClassInfo", "IconIndex", CStr(intIconIndex))
         INIWrite(desktopiniPath, ".ShellClassInfo", "Infotip", txtNote.Text)
-        INIWrite(desktopiniPath, ".ShellClassInfo", "ConfirmFileOp", CStr(0))
+        INIWrite(desktopiniPath, ".ShellClassInfo", "ConfirmFileOp", "0")
         INIWrite(desktopiniPath, "{BE098140-A513-11D0-A3A4-00C04FD706EC}", "IconArea_Image", strBGPath)
         INIWrite(desktopiniPath, "{BE098140-A513-11D0-A3A4-00C04FD706EC}", "IconArea_Text", ConvertToHex(lblFontCol.ForeColor))
-        INIWrite(desktopiniPath, "{BE098140-A513-11D0-A3A4-00C04FD706EC}", "Attributes", CStr(1))
+        INIWrite(desktopiniPath, "{BE098140-A513-11D0-A3A4-00C04FD706EC}", "Attributes", "1")
         INIWrite(desktopiniPath, "ExtShellFolderViews", "{BE098140-A513-11D0-A3A4-00C04FD706EC}", "{BE098140-A513-11D0-A3A4-00C04FD706EC}")
         INIWrite(desktopiniPath, "ExtShellFolderViews", "{5984FFE0-28D4-11CF-AE66-08002B2E1262}", "{5984FFE0-28D4-11CF-AE66-08002B2E1262}")
 
@@ -223,7 +221,7 @@ Partial Public Class frmFolderChange
 
         ' A newly picked picture is copied over folder.jpg. A cleared preview deletes it.
         ' Otherwise the existing file is kept.
-        If Not CStr(strThumPath) = "" Then
+        If Not strThumPath = "" Then
             File.Copy(strThumPath, selectedFolder + "\folder.jpg", True)
         ElseIf picThum.Image Is Nothing Then
             File.Delete(selectedFolder + "\folder.jpg")
