@@ -48,7 +48,7 @@ Public Class frmShutDownMain
 
     End Sub
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmShutDownMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AdvancedWizard1.NextButtonText = "下一步 >"
     End Sub
 
@@ -246,7 +246,7 @@ Public Class frmShutDownMain
 
     Private Sub btnOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFile.Click
         OpenFileDialog1.Filter = "可执行文件（*.exe）|*.exe|所有文件（*.*）|*.*"
-        OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles).ToString
+        OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtRunApp.Text = OpenFileDialog1.FileName
         End If
@@ -308,7 +308,6 @@ Public Class frmShutDownMain
                 Next
                 lblDateSettings.Text &= System.Environment.NewLine & DateTimePicker1.Value.ToShortTimeString
             Case "每月"
-                lblDateSettings.Text &= ""
                 For Each day In clbMonthDay.CheckedItems
                     lblDateSettings.Text &= day & "号；"
                 Next
@@ -411,9 +410,8 @@ Public Class frmShutDownMain
             objTask.ApplicationName = Application.StartupPath + "\ShutDownCommand.exe"
         ElseIf strType = "提醒" Then
             objTask.Parameters = "提醒"
-            ' TimeSpan ticks are 100 ns, so 10,000,000 ticks is one second. A setting of 60 gives
-            ' a 66-second limit.
-            If chkEnableRemain.Checked Then objTask.MaxRunTime = New TimeSpan((nudRemainSecond.Value + 6) * 10000000)
+            ' A setting of 60 gives a 66-second limit.
+            If chkEnableRemain.Checked Then objTask.MaxRunTime = New TimeSpan((nudRemainSecond.Value + 6) * TimeSpan.TicksPerSecond)
             objTask.ApplicationName = Application.StartupPath + "\ShutDownCommand.exe"
         Else
             objTask.ApplicationName = runAppName
