@@ -68,7 +68,7 @@ Public Class Uninstaller
                 If objSubRK.GetValue("DisplayIcon", "") <> "" AndAlso IO.File.Exists(objSubRK.GetValue("DisplayIcon").Split(",")(0)) Then IconFilePath = objSubRK.GetValue("DisplayIcon")
                 ' For subkeys starting with "{", the Installer Products keys are searched for a
                 ' ProductIcon containing the subkey name.
-                If IconFilePath = "" AndAlso CBool(strArr(4).StartsWith("{")) Then IconFilePath = GetIDIconPath(strArr(4))
+                If IconFilePath = "" AndAlso strArr(4).StartsWith("{") Then IconFilePath = GetIDIconPath(strArr(4))
                 If IconFilePath = "" AndAlso objShellShortcut.IconPath <> "" Then IconFilePath = objShellShortcut.IconPath
                 If IconFilePath = "" AndAlso objShellShortcut.Path <> "" Then IconFilePath = objShellShortcut.Path
                 If IconFilePath = "" AndAlso strArr(5) <> "" AndAlso IO.Directory.Exists(strArr(5)) Then IconFilePath = GetExeIconPath(strArr(5))
@@ -339,11 +339,11 @@ Public Class Uninstaller
     End Property
 
     '枚举目录文件
-    Private Sub GetEachDirFiles(ByVal path As String, ByVal bln As Boolean, ByVal ScanFileType As String)
+    Private Sub GetEachDirFiles(ByVal path As String, ByVal blnNewList As Boolean, ByVal ScanFileType As String)
         '控制递归次数
         Static counter As Short
         Try
-            If bln = True Then counter = 0
+            If blnNewList = True Then counter = 0
             Dim Dir As String
             For Each Dir In System.IO.Directory.GetFiles(path, ScanFileType)
                 ReDim Preserve arrEachDirFiles(counter)
@@ -363,8 +363,8 @@ Public Class Uninstaller
             Dim strDir As String = Environment.GetFolderPath(Environment.SpecialFolder.StartMenu)
             ' No Start menu folder (Mono): the "All Users" path built below would be "\", the root.
             If strDir = "" Then Return New String() {}
-            ' The per-user Start menu is scanned first. The all-users one follows with bln False,
-            ' so both sets of shortcuts end up in one array.
+            ' The per-user Start menu is scanned first. The all-users one follows with blnNewList
+            ' False, so both sets of shortcuts end up in one array.
             GetEachDirFiles(strDir, True, "*.lnk")
             ' Replace swaps every occurrence of the user name in the path. The Else branch instead
             ' rebuilds the path segment by segment, and the result ends with a backslash.

@@ -31,7 +31,7 @@ Public Class frmAnalyze
     Private Sub frmAnalyze_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Dim i As Byte
         If Me.WindowState = FormWindowState.Maximized Then
-            For i = 0 To CByte(Me.livSummary.Columns.Count - 1)
+            For i = 0 To Me.livSummary.Columns.Count - 1
                 ' A width of -2 sizes each column to fit its header text.
                 Me.livSummary.Columns(i).Width = -2
             Next

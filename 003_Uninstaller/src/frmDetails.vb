@@ -32,17 +32,17 @@ Public Class frmDetails
             ' Combo indices match list view indices because Load adds every item in the same
             ' order.
             Dim objLvi As ListViewItem = objFrmMain.livUninstaller.Items(cboPrograms.SelectedIndex)
-            Dim state() As String
+            Dim strLinks() As String
 
             lblPic.ImageIndex = objLvi.ImageIndex
 
             objUninstaller = New Uninstaller
 
-            state = objUninstaller(objLvi.SubItems(4).Text)
+            strLinks = objUninstaller(objLvi.SubItems(4).Text)
 
-            llHelp.Text = state(0)
-            llAbout.Text = state(1)
-            llUpdate.Text = state(2)
+            llHelp.Text = strLinks(0)
+            llAbout.Text = strLinks(1)
+            llUpdate.Text = strLinks(2)
             livInfo.Items.Clear()
             objUninstaller.AddOtherDetails(objLvi.SubItems(4).Text, livInfo)
         Catch ex As Exception

@@ -73,7 +73,7 @@ Public Class frmMain
 
 #End Region
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objChk As DevComponents.DotNetBar.ControlContainerItem
         objChk = New DevComponents.DotNetBar.ControlContainerItem("chk")
         objChk.Control = chkMarkedRed
@@ -81,9 +81,6 @@ Public Class frmMain
         objChk = New DevComponents.DotNetBar.ControlContainerItem("chk")
         objChk.Control = chkDontShowHotFix
         ExplorerBarGroupItem2.SubItems.Add(objChk)
-        frmDetails.objFrmMain = Me
-        frmAnalyze.objFrmMain = Me
-        objUninstaller = New Uninstaller
         ' initLoad stops chkDontShowHotFix_CheckedChanged from reloading the list when the saved
         ' setting is applied below; the first load comes from Timer1 instead.
         initLoad = True
@@ -355,13 +352,13 @@ Public Class frmMain
     End Sub
 
     Private Sub chkMarkRed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMarkedRed.CheckedChanged
-        objUninstaller.MarkedRED = CBool(chkMarkedRed.Checked)
+        objUninstaller.MarkedRED = chkMarkedRed.Checked
         objUninstaller.IsNewApp(livUninstaller)
     End Sub
 
     Private Sub chkDontShowHotFix_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDontShowHotFix.CheckedChanged
-        objUninstaller.NoShowHotFix = CBool(chkDontShowHotFix.Checked)
-        ' Skips the reload triggered by Form1_Load setting Checked; later changes reload the list
+        objUninstaller.NoShowHotFix = chkDontShowHotFix.Checked
+        ' Skips the reload triggered by frmMain_Load setting Checked; later changes reload the list
         ' because the hotfix filter applies while the items are read.
         If initLoad = False Then
             GetItems()
@@ -414,21 +411,19 @@ Public Class frmMain
             ' The original file is copied to Backup before the first edit, and EBBIRestoreComponent
             ' copies it back; running this again keeps that backup.
             If Not File.Exists(Application.StartupPath & "\Backup\sysoc.inf") Then File.Copy(winPath & "\inf\sysoc.inf", Application.StartupPath & "\Backup\sysoc.inf", True)
-            Dim i As String = PCL.MyClsAccessINI.INIRead(winPath & "\inf\sysoc.inf", "Components")
+            Dim strComponents As String = PCL.MyClsAccessINI.INIRead(winPath & "\inf\sysoc.inf", "Components")
             ' The code expects the key names of the Components section as one string separated by
             ' null characters.
-            Dim strArr() As String = i.Split(New Char() {ControlChars.NullChar})
+            Dim strArr() As String = strComponents.Split(New Char() {ControlChars.NullChar})
             For Each str As String In strArr
-                Dim j As String = PCL.MyClsAccessINI.INIRead(winPath & "\inf\sysoc.inf", "Components", str)
+                Dim strValue As String = PCL.MyClsAccessINI.INIRead(winPath & "\inf\sysoc.inf", "Components", str)
                 '小写
-                If InStr(j, "hide") Then
-                    Dim n = j.Replace("hide", "")
-                    PCL.MyClsAccessINI.INIWrite(winPath & "\inf\sysoc.inf", "Components", str, n)
+                If InStr(strValue, "hide") Then
+                    PCL.MyClsAccessINI.INIWrite(winPath & "\inf\sysoc.inf", "Components", str, strValue.Replace("hide", ""))
                 End If
                 '大写及大小写混合：由原值去掉任何大小写的 hide，覆盖上面的写入
-                If InStr(j, "HIDE", CompareMethod.Text) Then
-                    Dim m = Replace(j, "HIDE", "", Compare:=CompareMethod.Text)
-                    PCL.MyClsAccessINI.INIWrite(winPath & "\inf\sysoc.inf", "Components", str, m)
+                If InStr(strValue, "HIDE", CompareMethod.Text) Then
+                    PCL.MyClsAccessINI.INIWrite(winPath & "\inf\sysoc.inf", "Components", str, Replace(strValue, "HIDE", "", Compare:=CompareMethod.Text))
                 End If
             Next
             If MessageBox.Show("已强制显示所有了的组件，是否立即查看及处理这些组件！", "询问", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = _
