@@ -1,5 +1,5 @@
-''' <summary>One test a job, through the forms as the program opens them.</summary>
-Public Class JobTests
+''' <summary>One test for each thing the program does, through the forms as the program opens them.</summary>
+Public Class FormTests
     Private Const MyComputer As String = "{20D04FE0-3AEA-1069-A2D8-08002B30309D}"
     Private Const MyDocuments As String = "{450D8FBA-AD25-11D0-98A8-0800361B1103}"
     Private Const RecycleBin As String = "{645FF040-5081-101B-9F08-00AA002F954E}"
@@ -8,7 +8,7 @@ Public Class JobTests
     Private Const Metrics As String = "Control Panel\Desktop\WindowMetrics"
 
     <Fact>
-    Public Sub Job1_DesktopItemsAndFirstIconAreSavedAndShownAgain()
+    Public Sub DesktopItemsAndFirstIconAreSavedAndShownAgain()
         ClearIconKeys()
         ' Windows' default: no icon size of the user's own, which the refresh leaves as it is.
         Registry.CurrentUser.CreateSubKey(Metrics).DeleteValue("Shell Icon Size", False)
@@ -35,7 +35,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job2_SystemIconsAreChangedRenamedAndRestored()
+    Public Sub SystemIconsAreChangedRenamedAndRestored()
         ClearIconKeys()
         Using frm As New frmSystem
             frm.Show()
@@ -78,7 +78,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job3_AppearanceShowsPreviewsAndWritesSizeAndSpacings()
+    Public Sub AppearanceShowsPreviewsAndWritesSizeAndSpacings()
         SystemParametersInfo(SPI_ICONHORIZONTALSPACING, 80, 0L, 3)
         SystemParametersInfo(SPI_ICONVERTICALSPACING, 90, 0L, 3)
         ShellIconSize = "32"
@@ -103,7 +103,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job4_RepairDeletesIconCacheAndDriveIcons()
+    Public Sub RepairDeletesIconCacheAndDriveIcons()
         Registry.LocalMachine.CreateSubKey(DriveIcons & "\C\DefaultIcon").SetValue("", "x.ico,0")
         Dim cache As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "IconCache.db")
         Directory.CreateDirectory(Path.GetDirectoryName(cache))
@@ -119,7 +119,7 @@ Public Class JobTests
 
     ''' <summary>The window's Load needs drive letters, so the drive row is the one initDrvIcon makes for C:.</summary>
     <Fact>
-    Public Sub Job5_DriveIconIsSavedAndDeleted()
+    Public Sub DriveIconIsSavedAndDeleted()
         ClearIconKeys()
         Using frm As New frmCustomExplorer
             frm.livCustomDrive.Items.Add(New ListViewItem(New String() {"C:", "", "", "", "", "shell32.dll", "8", "", "false"}))
@@ -149,7 +149,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job5_FolderSettingsAreReadFromAndWrittenToDesktopIni()
+    Public Sub FolderSettingsAreReadFromAndWrittenToDesktopIni()
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
         File.WriteAllText(Path.Combine(folder, "folder.jpg"), "no picture")

@@ -1,4 +1,4 @@
-''' <summary>The rules the jobs rest on, through Module2's registry procedures and frmAppearance.</summary>
+''' <summary>The rules the forms rest on, through Module2's registry procedures and frmAppearance.</summary>
 Public Class RuleTests
     Private Const ShellIcons As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Shell Icons"
     Private Const TestClass As String = "{00000000-0000-0000-0000-000000000001}"

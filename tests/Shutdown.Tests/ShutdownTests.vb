@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Microsoft.Win32
 Imports Shutdown
 
-' The Shutdown wizard's jobs, driven as a user would through frmShutDownMain's own wizard: its
+' What the Shutdown wizard does, driven as a user would through frmShutDownMain's own wizard: its
 ' buttons, its controls and the message boxes it shows. Tasks are read back from the Tasks folder.
 Public Class ShutdownTests
     Implements IDisposable

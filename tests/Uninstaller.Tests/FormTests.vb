@@ -1,5 +1,5 @@
-''' <summary>One test a job of the Uninstaller, through frmMain, frmDetails and frmAnalyze as the program joins them.</summary>
-Public Class JobTests
+''' <summary>One test for each thing the Uninstaller does, through frmMain, frmDetails and frmAnalyze as the program joins them.</summary>
+Public Class FormTests
     Private Const UninstallDir As String = "/LocalMachine/software/microsoft/windows/currentversion/uninstall/"
 
     Private Shared Function MakeIcon() As String
@@ -15,7 +15,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub Job1_List_SizesCount_HotFixes_NewMarks()
+    Public Sub List_SizesCount_HotFixes_NewMarks()
         Dim dirB As String = NewTempDir()
         File.WriteAllBytes(Path.Combine(dirB, "data.bin"), New Byte(1024 * 1024 - 1) {})
         SetPrograms({"Alpha", "DisplayName", "Alpha Editor", "UninstallString", "/bin/true", "DisplayIcon", MakeIcon() & ",0", "InstallDate", "20240115", "EstimatedSize", 2048},
@@ -49,7 +49,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job2_Views_Sort_Find_InformationPanel()
+    Public Sub Views_Sort_Find_InformationPanel()
         SetPrograms({"Alpha", "DisplayName", "Alpha Editor", "UninstallString", "/bin/true", "EstimatedSize", 2048},
                     {"Beta", "DisplayName", "Beta Tool", "UninstallString", "/bin/true"},
                     {"Gamma", "DisplayName", "Gamma Player", "UninstallString", "/bin/true"})
@@ -100,7 +100,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job3_Details_LinksAndOtherDetails_AnotherProgramPicked()
+    Public Sub Details_LinksAndOtherDetails_AnotherProgramPicked()
         SetPrograms({"Alpha", "DisplayName", "Alpha Editor", "UninstallString", "/bin/true", "HelpLink", "http://example.com/help", "DisplayVersion", "2.1", "Publisher", "Alpha Soft"},
                     {"Beta", "DisplayName", "Beta Tool", "UninstallString", "/bin/true", "URLUpdateInfo", "http://example.com/update"})
         Dim f As frmMain = OpenMain()
@@ -127,7 +127,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job4_Uninstall_RunsCommandWaits_Analysis_RowGoesOnlyWithItsKey()
+    Public Sub Uninstall_RunsCommandWaits_Analysis_RowGoesOnlyWithItsKey()
         Dim reg As String = Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH")
         Assert.NotNull(reg)     'never the machine's own registry
         'the key its uninstaller deletes has a name no other test uses: this process keeps a key it has opened
@@ -153,7 +153,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job5_LogOff_AfterTheQuestion_KeyAndRowGo()
+    Public Sub LogOff_AfterTheQuestion_KeyAndRowGo()
         SetPrograms({"Alpha", "DisplayName", "Alpha Editor", "UninstallString", "/bin/true"},
                     {"Beta", "DisplayName", "Beta Tool", "UninstallString", "/bin/true"})
         Dim f As frmMain = OpenMain()
@@ -174,7 +174,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job6_Analysis_FindsLeftovers_SelectAll_RemovesChecked()
+    Public Sub Analysis_FindsLeftovers_SelectAll_RemovesChecked()
         Dim dir As String = Path.Combine(NewTempDir, "FooTool")
         Directory.CreateDirectory(dir)
         File.WriteAllText(Path.Combine(dir, "foo.exe"), "MZ")
@@ -226,7 +226,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job7_BackupRegistry_OnlyAbove30MB_AndRestore()
+    Public Sub BackupRegistry_OnlyAbove30MB_AndRestore()
         Dim dir As String = NewTempDir()
         For Each big As Boolean In {False, True}
             If big Then
@@ -277,7 +277,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job8_ForceShowComponents_BackedUp_AndRestored()
+    Public Sub ForceShowComponents_BackedUp_AndRestored()
         Dim sysoc As String = Path.Combine(Environment.GetEnvironmentVariable("WINDIR"), "inf", "sysoc.inf")
         Dim original As String = File.ReadAllText(sysoc)
         Assert.Contains("hide", original)
@@ -303,7 +303,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job9_Exit_WritesLastUninstallDat()
+    Public Sub Exit_WritesLastUninstallDat()
         SetPrograms({"Alpha", "DisplayName", "Alpha Editor", "UninstallString", "/bin/true"},
                     {"Beta", "DisplayName", "Beta Tool", "UninstallString", "/bin/true"})
         Dim f As frmMain = OpenMain()

@@ -1,6 +1,6 @@
 Imports System.Text
 
-''' <summary>The rules the jobs rest on: command forms, dates, icons, details, shortcuts, the analysis' registry search.</summary>
+''' <summary>The rules the forms rest on: command forms, dates, icons, details, shortcuts, the analysis' registry search.</summary>
 Public Class RuleTests
 
     <Fact>
