@@ -417,11 +417,7 @@ Public Class frmMain
             Dim strArr() As String = strComponents.Split(New Char() {ControlChars.NullChar})
             For Each str As String In strArr
                 Dim strValue As String = PCL.MyClsAccessINI.INIRead(winPath & "\inf\sysoc.inf", "Components", str)
-                '小写
-                If InStr(strValue, "hide") Then
-                    PCL.MyClsAccessINI.INIWrite(winPath & "\inf\sysoc.inf", "Components", str, strValue.Replace("hide", ""))
-                End If
-                '大写及大小写混合：由原值去掉任何大小写的 hide，覆盖上面的写入
+                '小写、大写及大小写混合：去掉任何大小写的 hide
                 If InStr(strValue, "HIDE", CompareMethod.Text) Then
                     PCL.MyClsAccessINI.INIWrite(winPath & "\inf\sysoc.inf", "Components", str, Replace(strValue, "HIDE", "", Compare:=CompareMethod.Text))
                 End If
