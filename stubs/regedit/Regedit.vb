@@ -67,7 +67,7 @@ Module Regedit
         Dim lines() As String = IO.File.ReadAllLines(file)
         '不是注册表脚本的文件不导入，以退出码 1 结束（文件不存在时同样以异常结束）
         If lines.Length = 0 OrElse (lines(0).Trim <> "REGEDIT4" AndAlso lines(0).Trim <> "Windows Registry Editor Version 5.00") Then Environment.Exit(1)
-        Dim textEncoding As Encoding = If(lines.Length > 0 AndAlso lines(0).Trim = "REGEDIT4", Encoding.Default, Encoding.Unicode)
+        Dim textEncoding As Encoding = If(lines(0).Trim = "REGEDIT4", Encoding.Default, Encoding.Unicode)
         Dim key As RegistryKey = Nothing
         Dim line As String = ""
         For Each part As String In lines
